@@ -255,6 +255,8 @@ Public Class frmMain
             posCall = InStr(RichTextBox1.Text, "<CALL:")
             posCallUpdate = InStr(RichTextBox1.Text, "<APP_QSO_UPDATE:")
             If posCall <> 0 Then
+                ' A plain call ends an earlier update: its lookup is transferred as usual again.
+                logbookUpdate = False
                 If Mid(RichTextBox1.Text, 1, 6) = "<CALL:" Then
                     ' Only one- or two-digit lengths are read. In "<CALL:4>W1AW", char 8 is ">",
                     ' so the length 4 comes from char 7 and the call starts at 9. In

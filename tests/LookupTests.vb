@@ -117,7 +117,10 @@ Public Class LookupTests
                 Assert.Equal("", logger.txtTransfer.Text)
                 Raise(look.Label2, "OnClick", EventArgs.Empty)
                 Assert.Equal("<IOTA: 6>NA-065", logger.txtTransfer.Text)
+                logger.txtTransfer.Text = ""
             End Sub)
+        Hand(logger, "<CALL:5>K6XYZ")
+        Assert.Equal("<IOTA: 6>NA-065", Run(Function() logger.txtTransfer.Text))
     End Sub
 
     <Fact>
