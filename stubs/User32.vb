@@ -25,29 +25,28 @@ Public Module User32
 
     ''' <summary>Queues the message to the window's WndProc; 0 where no window has the handle.</summary>
     Public Function PostMessage(hWnd As Integer, wMsg As Integer, wParam As Integer, lParam As Integer) As Integer
-        Dim target As Control = Control.FromHandle(New IntPtr(hWnd))
-        If target Is Nothing OrElse target.IsDisposed Then Return 0
-        target.BeginInvoke(New Action(Sub() Deliver(target, wMsg, wParam, lParam)))
-        Return 1
+        Return OnWindow(hWnd, False, Sub(target) Deliver(target, wMsg, wParam, lParam))
     End Function
 
     ''' <summary>Delivers the message at once; WM_SETTEXT (12) sets the control's text.</summary>
     Public Function SendMessage(hWnd As Integer, wMsg As Integer, wParam As Integer, lParam As String) As Integer
-        Dim target As Control = Control.FromHandle(New IntPtr(hWnd))
-        If target Is Nothing OrElse target.IsDisposed Then Return 0
-        If wMsg = 12 Then target.Invoke(New Action(Sub() target.Text = lParam))
-        Return 1
+        Return OnWindow(hWnd, True, Sub(target) If wMsg = 12 Then target.Text = lParam)
     End Function
 
     Public Function SendMessage(hWnd As Integer, wMsg As Integer, wParam As Integer, lParam As Integer) As Integer
+        Return OnWindow(hWnd, True, Sub(target) Deliver(target, wMsg, wParam, lParam))
+    End Function
+
+    ' Runs work on the thread of the window with the handle, at once or queued; 0 where there is none.
+    Private Function OnWindow(hWnd As Integer, wait As Boolean, work As Action(Of Control)) As Integer
         Dim target As Control = Control.FromHandle(New IntPtr(hWnd))
         If target Is Nothing OrElse target.IsDisposed Then Return 0
-        target.Invoke(New Action(Sub() Deliver(target, wMsg, wParam, lParam)))
+        Dim run As New Action(Sub() If Not target.IsDisposed Then work(target))
+        If wait Then target.Invoke(run) Else target.BeginInvoke(run)
         Return 1
     End Function
 
     Private Sub Deliver(target As Control, wMsg As Integer, wParam As Integer, lParam As Integer)
-        If target.IsDisposed Then Return
         Dim m As Message = Message.Create(target.Handle, wMsg, New IntPtr(wParam), New IntPtr(lParam))
         wndProcMethod.Invoke(target, New Object() {m})
     End Sub
