@@ -22,16 +22,17 @@ Public Module HamCall
         Do
             Dim context As HttpListenerContext = listener.GetContext()
             Dim query = context.Request.QueryString
+            Dim callsign As String = UCase(query("callsign"))
             Dim reply As String
             If context.Request.Url.AbsolutePath <> "/call" Then
                 context.Response.StatusCode = 404
                 reply = "no such page"
             ElseIf query("username") <> args(1) OrElse query("password") <> args(2) Then
                 reply = "ERROR: login failed for " & query("username")
-            ElseIf Not callbook.ContainsKey(UCase(query("callsign"))) Then
-                reply = UCase(query("callsign")) & " NOT FOUND"
+            ElseIf Not callbook.ContainsKey(callsign) Then
+                reply = callsign & " NOT FOUND"
             Else
-                Dim fields() As String = callbook(UCase(query("callsign")))
+                Dim fields() As String = callbook(callsign)
                 Dim raw As New StringBuilder()
                 For i = 0 To delimiters.Length - 1
                     raw.Append(ChrW(delimiters(i))).Append(fields(i + 1))

@@ -26,6 +26,8 @@ Public Class frmLogger32
     Public ReadOnly btnPost As New Button With {.Text = "Post wParam, lParam to the program", .Dock = DockStyle.Top}
     ' The program's window, its RichTextBox1 and the message id of the accepted handshake.
     Public programhWnd, richTextBoxhWnd, programMsg As Integer
+    ' The ids of "Logger32 1" to "Logger32 5", the names the program may connect under.
+    Private ReadOnly handshakeIds() As Integer = Enumerable.Range(1, 5).Select(Function(n) RegisterWindowMessage("Logger32 " & n)).ToArray()
 
     Public Sub New()
         Text = "Logger32"
@@ -36,23 +38,22 @@ Public Class frmLogger32
     End Sub
 
     Protected Overrides Sub WndProc(ByRef m As Message)
-        For n = 1 To 5
-            If m.Msg = RegisterWindowMessage("Logger32 " & n) Then
-                Dim wParam As Integer = m.WParam.ToInt32(), lParam As Integer = m.LParam.ToInt32()
-                lstMessages.Items.Add("Logger32 " & n & ": wParam " & wParam & ", lParam " & lParam)
-                Select Case wParam
-                    Case 1
-                        ' Connect request: lParam 1 accepts, 0 rejects.
-                        programhWnd = lParam
-                        programMsg = m.Msg
-                        PostMessage(lParam, m.Msg, 0, If(chkReject.Checked, 0, 1))
-                    Case 2
-                        richTextBoxhWnd = lParam
-                    Case 3
-                        PostMessage(programhWnd, m.Msg, 3, txtTransfer.Handle.ToInt32())
-                End Select
-            End If
-        Next
+        Dim n As Integer = Array.IndexOf(handshakeIds, m.Msg) + 1
+        If n > 0 Then
+            Dim wParam As Integer = m.WParam.ToInt32(), lParam As Integer = m.LParam.ToInt32()
+            lstMessages.Items.Add("Logger32 " & n & ": wParam " & wParam & ", lParam " & lParam)
+            Select Case wParam
+                Case 1
+                    ' Connect request: lParam 1 accepts, 0 rejects.
+                    programhWnd = lParam
+                    programMsg = m.Msg
+                    PostMessage(lParam, m.Msg, 0, If(chkReject.Checked, 0, 1))
+                Case 2
+                    richTextBoxhWnd = lParam
+                Case 3
+                    PostMessage(programhWnd, m.Msg, 3, txtTransfer.Handle.ToInt32())
+            End Select
+        End If
         MyBase.WndProc(m)
     End Sub
 End Class
