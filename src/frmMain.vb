@@ -357,7 +357,7 @@ Public Class frmMain
     Private Sub Search()
         allClear()
         Label4.Text = "Searching....QRX"
-        WebBrowser1.Navigate("https://hamcall.net/call?username=" & userName & "&password=" & passWord & "&rawlookup=1&callsign=" & strCall & "&PROGRAM=Logger32")
+        WebBrowser1.Navigate("https://hamcall.net/call?username=" & Uri.EscapeDataString(userName) & "&password=" & Uri.EscapeDataString(passWord) & "&rawlookup=1&callsign=" & Uri.EscapeDataString(strCall) & "&PROGRAM=Logger32")
 
     End Sub
 
