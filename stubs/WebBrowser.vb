@@ -22,9 +22,9 @@ Namespace Global.System.Windows.Forms
                 Sub(sender, e)
                     If e.Error IsNot Nothing Then Return
                     Document.Body.InnerHtml = e.Result
-                    BeginInvoke(New Action(Sub() RaiseEvent DocumentCompleted(Me, New WebBrowserDocumentCompletedEventArgs(url))))
+                    RaiseEvent DocumentCompleted(Me, New WebBrowserDocumentCompletedEventArgs(url))
                 End Sub
-            Threading.ThreadPool.QueueUserWorkItem(Sub() client.DownloadStringAsync(url))
+            client.DownloadStringAsync(url)
         End Sub
 
         Public Class HtmlPage
