@@ -31,6 +31,12 @@ Public Class LookupTests
         WaitUntil(Function() MyProject.Forms.frmMain.Label4.Text = status, "status " & status)
     End Sub
 
+    ''' <summary>The call and the nine values that the lookup window shows.</summary>
+    Private Shared Function Fields(look As frmLookup) As String()
+        Return {look.Label1.Text, look.Label4.Text, look.Label5.Text, look.Label6.Text, look.Label7.Text,
+                look.Label8.Text, look.Label9.Text, look.Label10.Text, look.Label11.Text, look.Label13.Text}
+    End Function
+
     Private Shared Function LookupWindowOpen() As Boolean
         Return Run(Function() System.Windows.Forms.Application.OpenForms.OfType(Of frmLookup)().Any())
     End Function
@@ -51,17 +57,13 @@ Public Class LookupTests
         Run(Sub()
                 Dim look = MyProject.Forms.frmLookup
                 Assert.True(look.Visible)
-                Assert.Equal({"W1AW", "Hiram", "Newington", "CT", "Hartford", "USA", "FN31pr", "", "", ""},
-                             {look.Label1.Text, look.Label4.Text, look.Label5.Text, look.Label6.Text, look.Label7.Text,
-                              look.Label8.Text, look.Label9.Text, look.Label10.Text, look.Label11.Text, look.Label13.Text})
+                Assert.Equal({"W1AW", "Hiram", "Newington", "CT", "Hartford", "USA", "FN31pr", "", "", ""}, Fields(look))
             End Sub)
         Hand(logger, "<CALL:5>G4ABC")
         Run(Sub()
                 Dim look = MyProject.Forms.frmLookup
                 Assert.Equal("G4ABC found", MyProject.Forms.frmMain.Label4.Text)
-                Assert.Equal({"G4ABC", "John", "Cornwall", "", "", "England", "IO70kg", "EU-005", "EA5XX", "M0ABC"},
-                             {look.Label1.Text, look.Label4.Text, look.Label5.Text, look.Label6.Text, look.Label7.Text,
-                              look.Label8.Text, look.Label9.Text, look.Label10.Text, look.Label11.Text, look.Label13.Text})
+                Assert.Equal({"G4ABC", "John", "Cornwall", "", "", "England", "IO70kg", "EU-005", "EA5XX", "M0ABC"}, Fields(look))
             End Sub)
     End Sub
 
