@@ -1,7 +1,7 @@
 Imports LookupHamCall.My
 Imports Logger32
 
-' Jobs 3, 4, 5, 6, 13 and 15: the program and the Logger32 stand-in talking by window messages.
+' The program and the Logger32 stand-in talking by window messages.
 Public Class Logger32Tests
 
     Private Shared Function Log(logger As frmLogger32) As String

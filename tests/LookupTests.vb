@@ -4,7 +4,7 @@ Imports System.Threading
 Imports LookupHamCall.My
 Imports Logger32
 
-' Jobs 7 to 11, and the lookup repeated after a connect: the program looks calls up in the HamCall
+' Lookups, and the lookup repeated after a connect: the program looks calls up in the HamCall
 ' stand-in server, started here on 127.0.0.1 with the account N0CALL / secret.
 Public Class LookupTests
 

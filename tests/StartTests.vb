@@ -1,6 +1,6 @@
 Imports LookupHamCall.My
 
-' Jobs 1, 2, 12 and 14: start, setup, options and moving the strip, without Logger32.
+' Start, setup, options and moving the strip, without Logger32.
 Public Class StartTests
 
     <Fact>
