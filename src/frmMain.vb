@@ -59,10 +59,8 @@ Public Class frmMain
     Private Sub Command1_Click(eventSender As Object, eventArgs As EventArgs) Handles Command1.Click
         ' Sends the data in the TextBox sndText to Logger32
 
-        Dim s As String
-        s = sndText.Text
         ' Empty text is not sent, and neither is text sent before the textbox handle arrives.
-        If Len(s) > 0 And Logger32TextBoxhWnd <> 0 Then SendMessage(Logger32TextBoxhWnd, 12, 0, s)
+        If Len(sndText.Text) > 0 And Logger32TextBoxhWnd <> 0 Then SendMessage(Logger32TextBoxhWnd, 12, 0, sndText.Text)
         AppActivate("Logger32")
         Return
 
@@ -172,14 +170,10 @@ Public Class frmMain
     Private Sub Timer_Tick(eventSender As Object, eventArgs As EventArgs) Handles Timer.Tick
         ' Occurred every X-amount of seconds (as been set in the Form_Load procedure)
 
-        Dim s As String
-        Dim sx As String
         If Timer.Interval = isLogger32There Then
             ' First we wait and look for Logger32
-            s = vbNullString
-            sx = "Logger32"
             '  Find the window
-            L32hWnd = FindWindow(s, sx)
+            L32hWnd = FindWindow(vbNullString, "Logger32")
             ' Exit if we are hang
             If L32hWnd = 0 Then
                 Exit Sub
@@ -189,8 +183,7 @@ Public Class frmMain
                 ' The handshake uses registered messages named "Logger32 1" to "Logger32 5". Each
                 ' request posts wParam 1 with this form's handle, and the reply comes back to
                 ' WndProc under the same id.
-                sx = "Logger32 1"
-                L32Msg = RegisterWindowMessage(sx)
+                L32Msg = RegisterWindowMessage("Logger32 1")
                 tBuffer = "Logger32 1"
                 PostMessage(L32hWnd, L32Msg, 1, GhW)
             End If
