@@ -267,7 +267,6 @@ Public Class frmMain
             ElseIf posCallUpdate <> 0 Then
                 logbookUpdate = True
                 If Mid(RichTextBox1.Text, 1, 16) = "<APP_QSO_UPDATE:" Then
-                    logbookUpdate = True
                     ' Same layout shifted by ten: "<APP_QSO_UPDATE:6>K1ABCD" has ">" at char 18,
                     ' so the length is taken from char 17 and the call starts at 19.
                     If Mid(RichTextBox1.Text, 18, 1) = ">" Then
@@ -377,7 +376,6 @@ Public Class frmMain
             frmLookup.Label1.Enabled = True
             frmLookup.Label1.BackColor = Color.FromArgb(192, 192, 255)
         End If
-        ascii = 181
         ascii = 184
         posfrom = InStr(TextBox1.Text, Chr(ascii))
         If posfrom <> 0 Then
