@@ -1,4 +1,4 @@
-' Stand-in for the four user32.dll window-message functions that the program declares (user32.dll is
+' Stand-in for the four user32.dll window-message functions that the program calls (user32.dll is
 ' not to be had here). It joins the windows of this process only: a handle is that of an open form
 ' or control, found with Control.FromHandle.
 Imports System.Reflection
